@@ -112,15 +112,13 @@ Module modSystem_Log
     Private Sub OnLogDisplay(ByVal asStr As String)
         Try
             With frmMain.lstLog
-                ' At 100 entries the list is emptied and the incoming line is not added, though it
-                ' is still in the file.
+                ' At 100 entries the list is emptied before the incoming line is added.
                 If .Items.Count >= 100 Then
                     .Items.Clear()
-                Else
-                    .Items.Add(asStr)
-                    ' Selecting the last entry scrolls the list to the newest line.
-                    .SelectedIndex = .Items.Count - 1
                 End If
+                .Items.Add(asStr)
+                ' Selecting the last entry scrolls the list to the newest line.
+                .SelectedIndex = .Items.Count - 1
             End With
 
         Catch ex As Exception

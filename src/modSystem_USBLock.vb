@@ -203,7 +203,8 @@ Module modSystem_USBLock
 
                 Dim sData As String = String.Empty
 
-                For IDX As Integer = 0 To 8
+                ' The first 12 bytes, as many as the product code has.
+                For IDX As Integer = 0 To 11
                     sData &= Chr(cbaBuffer(IDX))
                 Next
 
