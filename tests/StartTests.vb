@@ -1,7 +1,7 @@
 ' My.Forms keeps one frmMain a thread and the lock's state is module-wide, so tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-Public Module Program
+Public Module DefaultForm
     ''' <summary>
     ''' The frmMain default instance that the program runs and modSystem_Log writes to, shown.
     ''' </summary>
