@@ -71,12 +71,10 @@ Module modSystem_Log
         Dim sLogDisplay As String = String.Empty
 
         Try
-            sLogFolder = AppDomain.CurrentDomain.BaseDirectory & "log\" & Format((Now), "yyyy") & "\" & Format((Now), "MM") & "\"
-            sLogName = sLogFolder & Format((Now), "yyyyMMdd") & ".log"
+            sLogFolder = AppDomain.CurrentDomain.BaseDirectory & "log\" & Format(Now, "yyyy") & "\" & Format(Now, "MM") & "\"
+            sLogName = sLogFolder & Format(Now, "yyyyMMdd") & ".log"
 
-            sLogStr = ""
-
-            sLogStr &= "[" & Format((Now), "yyyy-MM-dd HH:mm:ss.fff") & "]" & vbTab
+            sLogStr &= "[" & Format(Now, "yyyy-MM-dd HH:mm:ss.fff") & "]" & vbTab
 
             ' Types longer than 13 characters get one tab and shorter ones get two, which keeps
             ' messages aligned. For example, "SYSTEM_USBLOCK" (14) gets one and "SYSTEM_LOG" (10)
@@ -85,7 +83,7 @@ Module modSystem_Log
 
             sLogStr &= asStr
 
-            sLogDisplay = "[" & Format((Now), "yyyy-MM-dd HH:mm:ss") & "]" & vbTab & asStr
+            sLogDisplay = "[" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "]" & vbTab & asStr
 
             If gf_Fold_Exists(sLogFolder) = False Then gf_Fold_Create(sLogFolder)
 
