@@ -82,8 +82,6 @@ Public Class frmMain
 
     Private Sub cmdInit_Click(sender As Object, e As EventArgs) Handles cmdInit.Click
 
-        Dim IsSuccess As Boolean = False
-
         Try
             ' The boxes and log are cleared before Init runs, so they stay empty whatever Init
             ' returns.
@@ -92,7 +90,7 @@ Public Class frmMain
             txtUSBPass.Clear()
             txtUSBRead.Clear()
             lstLog.Items.Clear()
-            IsSuccess = gf_USBLOCK_Init()
+            gf_USBLOCK_Init()
         Catch ex As Exception
 
         End Try
@@ -105,7 +103,7 @@ Public Class frmMain
 
         Try
             ' Reinitialise first so a one-click run starts from the same state as a reset.
-            IsSuccess = gf_USBLOCK_Init()
+            gf_USBLOCK_Init()
             IsSuccess = gf_USBLOCK_Open()
             If IsSuccess Then
                 txtUSBOpen.Text = "USB LOCK 장치 연결에 성공하였습니다."

@@ -72,9 +72,7 @@ Module modSystem_USBLock
     '----------------------------------------------------------------------------------------------------
     Function gf_USBLOCK_Create() As Boolean
         Try
-            Dim bRet As Boolean = False
-
-            bRet = gf_USBLOCK_Init()
+            gf_USBLOCK_Init()
 
             gf_Log_Keep(SectionName, "USB LOCK 생성에 성공하였습니다.")
 
