@@ -171,24 +171,24 @@ Module modSystem_Aes
     ''' </summary>
     Private Function f_Aes_StripNull(ByVal asStr As String) As String
         Dim loc As Integer = 1
-        Dim bytStr As String = asStr
+        Dim sStr As String = asStr
 
         Try
             Do While loc > 0
-                loc = InStr(loc, bytStr, Chr(0), vbBinaryCompare)
+                loc = InStr(loc, sStr, Chr(0), vbBinaryCompare)
 
                 If loc > 0 Then
-                    bytStr = Left(bytStr, loc - 1) & Right(bytStr, Len(bytStr) - loc)
+                    sStr = Left(sStr, loc - 1) & Right(sStr, Len(sStr) - loc)
                 End If
 
-                If loc > bytStr.Length Then Exit Do
+                If loc > sStr.Length Then Exit Do
             Loop
 
-            Return bytStr
+            Return sStr
 
         Catch ex As Exception
             gf_Log_Keep(SectionName, "암호 변환 실패하였습니다.(원인: " & ex.Message & ")")
-            Return bytStr
+            Return sStr
         End Try
     End Function
 
